@@ -48,6 +48,11 @@ Friend Class DownLoad_Form
 		Dim ret As Short
 		lastID = 0
 
+		If CheckAllFile() = NG Then
+			SendAllList = NG
+			Exit Function
+		End If
+
 		'USBをオープン
 		If USBopen(isNeedReq, (AdrList.SelectedIndex), hUSB) = NG Then
             MsgBox("ターゲットに接続できませんでした")
@@ -57,7 +62,7 @@ Friend Class DownLoad_Form
 		' 200 ms pause after opening, before the first request.
 		Sleep(200)
 		
-		CancelSend = False
+		CanselSend = False
 		
 		' A new cancel window is made for each run and is closed and disposed at the end.
 		mCanselReceive = New frmCansel
@@ -131,6 +136,7 @@ Friend Class DownLoad_Form
             System.Windows.Forms.Application.DoEvents()
             If CanselSend = True Then
                 System.Windows.Forms.Application.DoEvents()
+                ret = NG
                 Exit For
             End If
 
@@ -371,6 +377,9 @@ ExitSend:
 	
 	Public Function isExistTarget(ByVal targName As String) As Boolean
 		isExistTarget = False
+		For Each targ As controlINI.myTargSettings In mySettings.myTarg
+			If String.Compare(targ.strTarget, targName, True) = 0 Then isExistTarget = True
+		Next
 	End Function
 	
 	Private Sub DownLoad_Form_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

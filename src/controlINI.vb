@@ -13,7 +13,7 @@ Module controlINI
     ''' These are the ANSI ("A") variants, so strings are converted with the system ANSI code page.
     ''' The Japanese guide text survives only where that code page can hold it.
     ''' </summary>
-    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal lpString As String, ByVal lpFileName As String) As Integer
+    Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpString As String, ByVal lpFileName As String) As Integer
     Private Const FNAME_INI As String = "USBdownload.ini"
     Private Const DFLT_TARGETS As String = "7351,7451,7461,7480T,FPGA"
     Private Const DFLT_TARGSEL As Integer = 0

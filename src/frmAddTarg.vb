@@ -114,6 +114,7 @@ Public Class frmAddTarg
         strFiles = Split(FileNames_TBox.Text, ",")
         ' A relative path is resolved against the process's current directory.
         strLoadFilePath = System.IO.Path.GetFullPath(FilePath_TBox.Text)
+        lngDelay = CLng(NumericUpDown1.Value)
         Me.DialogResult = Windows.Forms.DialogResult.OK
         If UseDLAPI_RB.Checked = True Then
             blnUseDLAPI = True
