@@ -11,7 +11,8 @@ Module controlINI
     Public Declare Function GetPrivateProfileInt Lib "kernel32" Alias "GetPrivateProfileIntA" (ByVal lpApplicationName As String, ByVal lpKeyName As String, ByVal nDefault As Integer, ByVal lpFileName As String) As Integer
     ''' <summary>
     ''' These are the ANSI ("A") variants, so strings are converted with the system ANSI code page.
-    ''' The Japanese guide text survives only where that code page can hold it.
+    ''' The Japanese guide text survives only where that code page can hold it. The key and value
+    ''' may be Nothing (a delete), so they go in as plain input strings that are not copied back.
     ''' </summary>
     Public Declare Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (ByVal lpApplicationName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpString As String, ByVal lpFileName As String) As Integer
     Private Const FNAME_INI As String = "USBdownload.ini"
