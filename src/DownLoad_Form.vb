@@ -637,6 +637,10 @@ L0:
     End Sub
 
     Private Sub ダウンロード対象を削除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ダウンロード対象を削除ToolStripMenuItem.Click
+        Call DeleteItem(mySettings.intLastTarg)
+        mySettings.intLastTarg = 0
+        Call saveMySettings(mySettings)
+        Call ReLoadIni()
     End Sub
 
     Private Sub SetMyWait(ByRef time As Integer)

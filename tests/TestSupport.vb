@@ -32,6 +32,21 @@ Module TestSupport
         Return If(File.Exists(target), File.ReadAllText(target), "")
     End Function
 
+    ' Types text over the box holding boxText in the open window titled title, then clicks its
+    ' button named button; False when no such window shows.
+    Function Answer(ByVal title As String, ByVal boxText As String, ByVal text As String, ByVal button As String) As Boolean
+        Dim window As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Visible AndAlso f.Text = title)
+        If window Is Nothing Then Return False
+        Dim controls As Control() = AllControls(window).ToArray()
+        controls.First(Function(c) (TypeOf c Is TextBox OrElse TypeOf c Is ComboBox) AndAlso c.Text = boxText).Text = text
+        controls.OfType(Of Button).First(Function(b) b.Text = button).PerformClick()
+        Return True
+    End Function
+
+    Function AllControls(ByVal parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
+
     ' Closes every MsgBox that shows while it runs, counting them, and calls onTick on each tick.
     Class MsgBoxCloser
         Implements IDisposable
