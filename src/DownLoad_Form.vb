@@ -118,9 +118,9 @@ Friend Class DownLoad_Form
                 If ret = NG Then
                     Exit For
                 End If
-                ' The upper four bits of the status byte, found by dividing by 16. CByte rounds
-                ' the quotient rather than truncating it. For example, 0x52 (82) gives 5.
-                nTotalLine = CByte(myGetState / (2 ^ 4))
+                ' The upper four bits of the status byte, found by integer division by 16. For
+                ' example, 0x52 (82) gives 5.
+                nTotalLine = CByte(myGetState \ 16)
             End If
 
             'sendRequest:コマンド送信 sendFile:ファイル送信
@@ -165,7 +165,7 @@ Friend Class DownLoad_Form
                     ' and 0 marks the try as failed. ret is reassigned on every try, so only the
                     ' last try decides the result.
                     mySendState = CByte(myGetState And 15)
-                    Dim remainLine As Byte = CByte(myGetState / (2 ^ 4))
+                    Dim remainLine As Byte = CByte(myGetState \ 16)
                     If ret <> OK Then
                         Exit For
                     End If
@@ -259,8 +259,10 @@ Finally_Send:
 				System.Windows.Forms.Application.DoEvents()
 				Exit Do
 			End If
-		Loop While strTXTLINE <> vbNullString
+		Loop While strTXTLINE IsNot Nothing
 ExitSend: 
+		' Reached from On Error too: a read or write error fails the send.
+		If Err.Number <> 0 Then myRet = NG
 		DispStatusMsg2("")
 		s.Dispose()
 		
@@ -331,7 +333,7 @@ ExitSend:
             strTXTLINE = s.ReadLine
             System.Windows.Forms.Application.DoEvents()
             LineCount = LineCount + 1
-        Loop While strTXTLINE <> vbNullString
+        Loop While strTXTLINE IsNot Nothing
         countFileLine = CInt(LineCount)
         s.Dispose()
     End Function

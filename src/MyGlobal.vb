@@ -31,7 +31,7 @@ Module MyGlobal
     Public Const MYUSB_RECIPIENT_DEVICE As Short = 0 ' デバイス宛要求
     Public Const MYUSB_RECIPIENT_INTERFACE As Short = 1 ' インタフェース宛要求
     Public Const MYUSB_RECIPIENT_ENDPOINT As Short = 2 ' エンドポイント宛要求
-    Public Const MYUSB_RECIPIENT_OTHER As Short = 4 ' 他の宛要求
+    Public Const MYUSB_RECIPIENT_OTHER As Short = 3 ' 他の宛要求
 
     Public Const DESCRIPTOR_TYPE_DEVICE As Short = 1 ' デバイスディスクリプタタイプ
     Public Const DESCRIPTOR_TYPE_CONFIGURATION As Short = 2 ' コンフィグレーションディスクリプタタイプ

@@ -183,10 +183,9 @@ WRITE_ERROR:
             strKey = "Files"
             'ファイル名用バッファ初期化
             ssBuf.Capacity = 512
-            ' Needs a target name of at least three characters, or Substring throws. A digit in
-            ' the third position ("7351" gives '5') selects the ROM defaults; anything else
-            ' ("FPGA" gives 'G') selects the FPGA defaults.
-            If IsNumeric(lstTargNames(intTgCnt).Substring(2, 1)) = True Then
+            ' A digit in the third position ("7351" gives '5') selects the ROM defaults; anything
+            ' else ("FPGA" gives 'G', a shorter name gives "") selects the FPGA defaults.
+            If IsNumeric(Mid(lstTargNames(intTgCnt), 3, 1)) = True Then
                 'ファイル名①
                 'iniから読込み
                 GetPrivateProfileString(strSection, strKey, DFLT_FILES, ssBuf, ssBuf.Capacity, strFileFullpath)

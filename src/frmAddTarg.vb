@@ -89,13 +89,13 @@ Public Class frmAddTarg
             Exit Function
         End If
 
-        If FilePath_TBox.Text = "PATHが入力されていません。" Then
-            MsgBox("", MsgBoxStyle.Exclamation)
+        If FilePath_TBox.Text = "" Then
+            MsgBox("PATHが入力されていません。", MsgBoxStyle.Exclamation)
             checkInputs = NG
             Exit Function
         End If
-        If Guide_TBox.Text = "ガイド表示が入力されていません。" Then
-            MsgBox("", MsgBoxStyle.Exclamation)
+        If Guide_TBox.Text = "" Then
+            MsgBox("ガイド表示が入力されていません。", MsgBoxStyle.Exclamation)
             checkInputs = NG
             Exit Function
         End If

@@ -55,8 +55,8 @@ Partial Class frmCansel
         Dim iSec As Integer
         Dim timeStr As String
 
-        ' CInt rounds; e.g. 3725 gives 5 s, 2 min, 1 h. Hours wrap at 24.
-        iSec = CInt(restTime Mod 60)
+        ' Fix drops the fraction of a second; e.g. 3725.7 gives 5 s, 2 min, 1 h. Hours wrap at 24.
+        iSec = CInt(Fix(restTime) Mod 60)
         restTime = (restTime - iSec) / 60
         iMin = CInt(restTime Mod 60)
         restTime = (restTime - iMin) / 60

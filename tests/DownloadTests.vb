@@ -40,7 +40,7 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
-    Sub NoTargetOrAMissingFileFailsAndSendsNothing()
+    Sub NoTargetAMissingFileOrAWriteErrorFailsAndSendsNothing()
         Dim dir As String = PrepareTarget(0)
         Dim target As String = Environment.GetEnvironmentVariable("USB2_TARGET")
         Using form As New DownLoad_Form, closer As New MsgBoxCloser
@@ -55,6 +55,13 @@ Public Class DownloadTests
             form.MasterExecDownLoad_Button.PerformClick()
             Assert.Equal("ダウンロード失敗", form.StatusBar1.Items(0).Text)
             Assert.Equal(3, closer.Count)
+
+            File.WriteAllText(Path.Combine(dir, "ROM5.s"), "S9030000FC")
+            Environment.SetEnvironmentVariable("USB2_TARGET", Path.Combine(dir, "gone", "target.txt"))
+            form.MasterExecDownLoad_Button.PerformClick()
+            Assert.Equal("ダウンロード失敗", form.StatusBar1.Items(0).Text)
+            Assert.Equal("mst.s転送でエラー発生", form.StatusBar1.Items(1).Text)
+            Assert.Equal(4, closer.Count)
         End Using
         Assert.Equal("", Received(dir))
     End Sub
@@ -79,6 +86,12 @@ Public Class DownloadTests
             Assert.Equal(DialogResult.None, dialog.DialogResult)
 
             dialog.Target_TBox.Text = "7352"
+            dialog.FilePath_TBox.Text = ""
+            dialog.OK_Button.PerformClick()
+            Assert.Equal(2, closer.Count)
+            Assert.Equal(DialogResult.None, dialog.DialogResult)
+
+            dialog.FilePath_TBox.Text = dir
             dialog.OK_Button.PerformClick()
             Assert.Equal(DialogResult.OK, dialog.DialogResult)
             Assert.Equal("7352", dialog.GetTargName)

@@ -8,13 +8,14 @@ Module TestSupport
     Public ReadOnly IniPath As String = Path.Combine(ProgramDir, "USBdownload.ini")
     Public ReadOnly SentFiles As String() = {"ROM3.s", "ROM4.s", "ROM5.s", "ROM6.s", "ROM7.s", "ROM8.s", "ROM9.s"}
 
-    ' Writes mst.s, slv.s and ROM3.s to ROM9.s in a new folder, points the INI's only target at it
-    ' and connects the stand-in to a target file in that folder; returns the folder.
+    ' Writes mst.s, slv.s and ROM3.s to ROM9.s, each with a blank line in the middle, in a new
+    ' folder, points the INI's only target at it and connects the stand-in to a target file in that
+    ' folder; returns the folder.
     Function PrepareTarget(ByVal delay As Integer) As String
         Dim dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Directory.CreateDirectory(dir)
         For Each name As String In {"mst.s", "slv.s"}.Concat(SentFiles)
-            File.WriteAllText(Path.Combine(dir, name), "S0" & name & vbCrLf & "S1130000A1B2" & vbCrLf & "S9030000FC" & vbCrLf)
+            File.WriteAllText(Path.Combine(dir, name), "S0" & name & vbCrLf & vbCrLf & "S1130000A1B2" & vbCrLf & "S9030000FC" & vbCrLf)
         Next
         File.WriteAllText(IniPath, "[Targets]" & vbCrLf & "Names=7351" & vbCrLf & "LastSel=0" & vbCrLf &
                           "[7351]" & vbCrLf & "Directory=" & dir & vbCrLf & "Delay=" & delay & vbCrLf)
@@ -22,9 +23,10 @@ Module TestSupport
         Return dir
     End Function
 
-    ' What the target should receive for a run whose first file is firstFile: each line with one LF.
+    ' What the target should receive for a run whose first file is firstFile: each line but the
+    ' blank ones, with one LF.
     Function Expected(ByVal dir As String, ByVal firstFile As String) As String
-        Return String.Concat({firstFile}.Concat(SentFiles).Select(Function(name) File.ReadAllText(Path.Combine(dir, name)).Replace(vbCrLf, vbLf)))
+        Return String.Concat({firstFile}.Concat(SentFiles).Select(Function(name) File.ReadAllText(Path.Combine(dir, name)).Replace(vbCrLf & vbCrLf, vbCrLf).Replace(vbCrLf, vbLf)))
     End Function
 
     Function Received(ByVal dir As String) As String
