@@ -26,7 +26,6 @@ Friend Class DownLoad_Form
 	Private mySettings As controlINI.mySettings
 	
 	Private IsEventEnabled As Boolean
-	Private CancelSend As Boolean
 
 	Private myWait As Integer
 	
@@ -42,7 +41,6 @@ Friend Class DownLoad_Form
 		Dim myGetState As Byte
 		Dim strFullPath As String
 		Dim j As Short
-		Dim Current As Object
 		Dim nTotalLine As Byte
 
 		Dim ret As Short
@@ -77,8 +75,6 @@ Friend Class DownLoad_Form
         Next
 		mCanselReceive.SetMaxMin(0, i)
 
-		Current = Now
-		
         For j = 0 To CShort(LoadFileNameList.Items.Count - 1)
             lastID = j
             If isNeedReq Then
@@ -87,7 +83,7 @@ Friend Class DownLoad_Form
                 ' Up to 3 tries, 500 ms apart. State 1 means the target is ready. A failed request
                 ' stops retrying at once.
                 For retryCount As Short = 0 To 2
-                    ret = sendRequest(1, myGetState)
+                    ret = sendRequest(REQ_START_DOWNLOAD, myGetState)
                     If ret = NG Then
                         Exit For
                     End If
@@ -113,7 +109,7 @@ Friend Class DownLoad_Form
                 End If
 
                 System.Windows.Forms.Application.DoEvents()
-                ret = sendRequest(2, myGetState)
+                ret = sendRequest(REQ_CHECK_DOWNLOAD, myGetState)
 
                 If ret = NG Then
                     Exit For
@@ -160,7 +156,7 @@ Friend Class DownLoad_Form
                 System.Windows.Forms.Application.DoEvents()
 
                 For retryCount As Short = 0 To 4
-                    ret = sendRequest(2, myGetState)
+                    ret = sendRequest(REQ_CHECK_DOWNLOAD, myGetState)
                     ' The lower four bits hold the state. 2 aborts the whole run, 3 ends the wait,
                     ' and 0 marks the try as failed. ret is reassigned on every try, so only the
                     ' last try decides the result.
@@ -215,8 +211,6 @@ Finally_Send:
 		Dim strTXTLINE As String
 		Dim myRet As Short
 
-        Dim intCount As Integer
-
 		myRet = OK
 		Dim s As System.IO.StreamReader = My.Computer.FileSystem.OpenTextFileReader(fname)
 		Do
@@ -224,7 +218,7 @@ Finally_Send:
             If strTXTLINE <> "" Then
                 System.Windows.Forms.Application.DoEvents()
                 ' ReadLine strips the line ending, and each line is sent with a single LF.
-                strTXTLINE = strTXTLINE & vbLf & ""
+                strTXTLINE = strTXTLINE & vbLf
                 If Me.DispSnedData_Check.CheckState = CheckState.Checked Then
                     DispStatusMsg2(strTXTLINE)
                 End If
@@ -251,8 +245,7 @@ Finally_Send:
                 System.Threading.Thread.Sleep(CInt(myWait))
             End If
 
-            intCount = 1
-            mCanselReceive.ProgressInc(intCount)
+            mCanselReceive.ProgressInc(1)
 			
 			If CanselSend = True Then
 				MsgBox("送信を中止しました。" & vbCrLf & "再度ダウンロードして下さい。", MsgBoxStyle.Exclamation)
@@ -266,7 +259,7 @@ ExitSend:
 		DispStatusMsg2("")
 		s.Dispose()
 		
-		SendFile = CShort(myRet)
+		SendFile = myRet
 	End Function
 	
 	
@@ -295,7 +288,7 @@ ExitSend:
 			myRet = NG
 		End If
 		
-		SendEndMsg = CShort(myRet)
+		SendEndMsg = myRet
 	End Function
 	
 	'---------------------------------------------------------------------------
@@ -317,7 +310,7 @@ ExitSend:
                 Exit For
             End If
         Next
-        CheckAllFile = CShort(myRet)
+        CheckAllFile = myRet
     End Function
 
 
@@ -357,7 +350,7 @@ ExitSend:
 		
 		lblObject.Text = "" 'lblObjectの文字列を空にする
 		For j = CShort(mySettings.myTarg(mySettings.intLastTarg).strFiles.GetLowerBound(0)) To CShort(mySettings.myTarg(mySettings.intLastTarg).strFiles.GetUpperBound(0))
-			LoadFileNameList.Items.Add(CType(mySettings.myTarg(mySettings.intLastTarg).strFiles(j), String))
+			LoadFileNameList.Items.Add(mySettings.myTarg(mySettings.intLastTarg).strFiles(j))
 			LoadFileName(j) = mySettings.myTarg(mySettings.intLastTarg).strFiles(j)
 			lblObject.Text = lblObject.Text & "," & LoadFileName(j)
 		Next
@@ -527,9 +520,6 @@ ExitSend:
 		End If
 
         ' ファイル名称を分割 ------
-        Dim k As Short
-        k = CShort(Len(CommonDialog1Open.FileName))
-        k = CShort(Len(CommonDialog1Open.FileName))
         LoadFilePath = Mid(CommonDialog1Open.FileName, 1, InStrRev(CommonDialog1Open.FileName, "\", , CompareMethod.Binary) - 1)
 
         LoadFilePath = System.IO.Path.GetDirectoryName(CommonDialog1Open.FileName)
@@ -542,7 +532,6 @@ L0:
     End Sub
 
     Private Sub btnChangeObjFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangeObjFolder.Click
-        Dim nonExistMessage As String = ""
         OpenFileDialog1.InitialDirectory = LoadFilePath
         OpenFileDialog1.Title = "オブジェクト・ファイルのあるフォルダを選択してください。"
         ' Cancel reopens the dialog, so the handler returns only after a file is chosen. Only the
