@@ -39,18 +39,14 @@ Err_:
 
 
     Public Function USBsend(ByVal cmd As String) As Short
-        Dim WriteCnt As Integer
-        WriteCnt = ausb_write(hUSB, cmd)
-        USBsend = WriteCnt
+        USBsend = ausb_write(hUSB, cmd)
     End Function
 
 
     Public Function USBread(ByVal cmd As String, ByVal RepeatCnt As Long, ByRef Buffer As String) As Short
         Dim Length As Integer
         Dim returnflg As Integer
-        Dim errCode As Integer
-        errCode = ausb_read(hUSB, Buffer, returnflg, Length)
-        USBread = errCode
+        USBread = ausb_read(hUSB, Buffer, returnflg, Length)
     End Function
 
 
@@ -77,10 +73,10 @@ Err_:
     Public Function sendRequest(ByRef x As Short, ByRef rdata As Byte) As Short
 
 
-        Dim break_w As Byte
+        Dim requestType_w As Byte
         Dim request_w As Byte
-        Dim transferred As Integer
-        Dim iWrkLen As Integer
+        Dim index_w As Integer
+        Dim value_w As Integer
         Dim length_w As Integer
         Dim transdata(8) As Byte
         Dim rcvdata(64) As Byte
@@ -100,18 +96,18 @@ Err_:
             Case REQ_START_DOWNLOAD
 
                 ' &HC1 is device-to-host, vendor type, interface recipient, with a 1-byte reply.
-                break_w = &HC1S
+                requestType_w = &HC1S
                 request_w = &HF0S
-                iWrkLen = 0
-                transferred = 0
+                value_w = 0
+                index_w = 0
                 length_w = 1
                 ret2 = 0
             Case REQ_CHECK_DOWNLOAD
 
-                break_w = &HC1S
+                requestType_w = &HC1S
                 request_w = &HF1S
-                iWrkLen = 0
-                transferred = 0
+                value_w = 0
+                index_w = 0
                 length_w = 1
                 ret2 = 0
         End Select
@@ -119,14 +115,14 @@ Err_:
         If ret2 = 0 Then
             ' Eight-byte setup packet: request type, request, then value, index and length, each
             ' low byte first.
-            transdata(0) = break_w
+            transdata(0) = requestType_w
             transdata(1) = request_w
-            transdata(2) = iWrkLen Mod 256
+            transdata(2) = value_w Mod 256
             ' / divides as floating point and rounds on conversion to Byte; for the values used
             ' here, e.g. 1 / 256 = 0.004, the high byte is 0.
-            transdata(3) = iWrkLen / 256
-            transdata(4) = transferred Mod 256
-            transdata(5) = transferred / 256
+            transdata(3) = value_w / 256
+            transdata(4) = index_w Mod 256
+            transdata(5) = index_w / 256
             transdata(6) = length_w Mod 256
             transdata(7) = length_w / 256
 
