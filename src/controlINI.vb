@@ -146,7 +146,6 @@ WRITE_ERROR:
         Dim strKey As String
         Dim strSection As String
         Dim intTgCnt As Integer
-        Dim intFlCnt As Integer
 
         '読込み用に文字列型バッファを初期化
         Dim ssBuf As New StringBuilder
@@ -231,7 +230,7 @@ WRITE_ERROR:
         Next
 
         '読込んだファイルが存在しない場合、デフォルト作成
-        If Dir(strFileFullpath.ToString, FileAttribute.Normal) = "" Then saveMySettings(sp)
+        If Dir(strFileFullpath, FileAttribute.Normal) = "" Then saveMySettings(sp)
     End Sub
 
     Public Sub DeleteSettings(ByVal strTarget As String)
