@@ -25,7 +25,6 @@ Partial Class frmCansel
     ''' </summary>
     Public Sub ProgressInc(ByRef inc As Integer)
         On Error Resume Next
-        Dim restTimeStr As String
         Dim nowTime As Decimal
         Dim percent As Double
         Dim elapsedTime As Decimal
@@ -43,8 +42,7 @@ Partial Class frmCansel
             elapsedTime = CSng((nowTime - StartTime) / myFreq)
             ' Elapsed time is scaled by the undone share, e.g. 25% after 10 s gives 30 s left.
             restTime = (100 - percent) / percent * elapsedTime
-            restTimeStr = formatSecToTime(restTime)
-            costTime_Label.Text = restTimeStr
+            costTime_Label.Text = formatSecToTime(restTime)
             System.Windows.Forms.Application.DoEvents()
         End If
     End Sub
@@ -77,8 +75,8 @@ Partial Class frmCansel
     End Function
 
     Public Sub SetMaxMin(ByRef min As Integer, ByRef max As Integer)
-        ProgressBar1.Maximum = CInt(CSng(max))
-        ProgressBar1.Minimum = CInt(CSng(min))
+        ProgressBar1.Maximum = max
+        ProgressBar1.Minimum = min
         ProgressBar1.Value = ProgressBar1.Minimum
         ' Timing starts here, so the estimate counts from this call; without a counter only the
         ' percentage is shown.
