@@ -39,8 +39,8 @@ Module MyGlobal
     Public Const DESCRIPTOR_TYPE_INTERFACE As Short = 4 ' インタフェースディスクリプタタイプ
     Public Const DESCRIPTOR_TYPE_ENDPOINT As Short = 5 ' エンドポイントディスクリプタタイプ
 
-    Public Const SIZE_OF_DEVDESCRIPTOR As Short = 18 ' デバイスディスクリプタの基本サイズ (Byte单位)
-    Public Const SIZE_OF_CONFIGDESCRIPTOR As Short = 9 ' コンフィグレーションディスクリプタの基本サイズ (Byte单位)
+    Public Const SIZE_OF_DEVDESCRIPTOR As Short = 18 ' デバイスディスクリプタの基本サイズ (Byte単位)
+    Public Const SIZE_OF_CONFIGDESCRIPTOR As Short = 9 ' コンフィグレーションディスクリプタの基本サイズ (Byte単位)
 
     Public Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Integer)
 
