@@ -596,7 +596,7 @@ L0:
         Dim mySetForm As frmAddTarg
         Dim dlg As DialogResult
         mySetForm = New frmAddTarg
-        mySetForm.Guide = "電源ON時押下キー： レンジDOWN ＋ DOWN"
+        mySetForm.Guide = DFLT_GUIDE
         mySetForm.callOwner = Me
         dlg = mySetForm.ShowDialog()
         If dlg = Windows.Forms.DialogResult.OK Then
