@@ -211,7 +211,7 @@ Err_:
             dstr = dstr & " " & wrkstr
             k = k + 1
             If (k = 4) Then
-                dstr += Chr(13) & Chr(10)
+                dstr += vbCrLf
                 k = 0
             End If
         Next i
