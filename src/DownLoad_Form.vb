@@ -502,7 +502,7 @@ ExitSend:
         ClearAllStatusMsg()
 
         ' Any error in the dialog, the save or the reload ends the handler silently.
-        On Error GoTo L0
+        On Error GoTo ErrHand
 
         CommonDialog1Open.InitialDirectory = LoadFilePath
 		CommonDialog1Open.Title = "ロードファイル フォルダの指定"
@@ -528,7 +528,7 @@ ExitSend:
 
         Call ReLoadIni()
         Exit Sub
-L0:
+ErrHand:
     End Sub
 
     Private Sub btnChangeObjFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnChangeObjFolder.Click
