@@ -95,8 +95,8 @@ Err_:
         Select Case x
             Case REQ_START_DOWNLOAD
 
-                ' &HC1 is device-to-host, vendor type, interface recipient, with a 1-byte reply.
-                requestType_w = &HC1S
+                ' Device-to-host, vendor type, interface recipient, with a 1-byte reply.
+                requestType_w = MYUSB_TRANS_DIR_IN Or MYUSB_TYPEOF_REQTYPE_VENDOR Or MYUSB_RECIPIENT_INTERFACE
                 request_w = &HF0S
                 value_w = 0
                 index_w = 0
@@ -104,7 +104,7 @@ Err_:
                 ret2 = 0
             Case REQ_CHECK_DOWNLOAD
 
-                requestType_w = &HC1S
+                requestType_w = MYUSB_TRANS_DIR_IN Or MYUSB_TYPEOF_REQTYPE_VENDOR Or MYUSB_RECIPIENT_INTERFACE
                 request_w = &HF1S
                 value_w = 0
                 index_w = 0
