@@ -207,8 +207,7 @@ Err_:
         ' Each byte becomes a space and two hex digits, with a line break after every fourth, e.g.
         ' 1, &HAB gives " 01 AB".
         For i = 0 To n - 1
-            Dim wrkstr As String = Right("0" & Hex(bstr(i)), 2)
-            dstr = dstr & " " & wrkstr
+            dstr = dstr & " " & Right("0" & Hex(bstr(i)), 2)
             k = k + 1
             If (k = 4) Then
                 dstr += vbCrLf
